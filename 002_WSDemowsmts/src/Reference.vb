@@ -539,6 +539,34 @@ Public Class MTS_WebService
     End Sub
     
     '''<remarks/>
+    <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://ws.arkom.co.il/MTS_CC_Transaction", RequestNamespace:="https://ws.arkom.co.il/", ResponseNamespace:="https://ws.arkom.co.il/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+    Public Function MTS_CC_Transaction(ByVal TerminalNUM As String, ByVal Password As String, ByVal TransactionID As String, ByVal CardNum As String, ByVal CardExpiry As String, ByVal TransSum As Double, ByVal TransPoints As Double, ByVal Last4Digits As String, ByVal CVV2 As String, ByVal ID As String, ByVal TransCurrency As String, ByVal ISO_Currency As String, ByVal CreditType As Integer, ByVal ApprovalCode As String, ByVal FirstPayment As Double, ByVal FixedPayment As Double, ByVal NumOfFixedPayments As Integer, ByVal TransRef As String, ByVal J_Prm As Integer, ByVal Z_Prm As String, ByVal Q_Prm As String, ByVal R_Prm As String, ByRef Answer As String, ByRef MerchantNote As String, ByRef ClientNote As String) As Integer
+        ' The one-step charge: the 22 values of MTS_PutTransactionRequest go out, and the
+        ' answer and both slips come back as MTS_GetTransactionResults returns them.
+        Dim results() As Object = Me.Invoke("MTS_CC_Transaction", New Object() {TerminalNUM, Password, TransactionID, CardNum, CardExpiry, TransSum, TransPoints, Last4Digits, CVV2, ID, TransCurrency, ISO_Currency, CreditType, ApprovalCode, FirstPayment, FixedPayment, NumOfFixedPayments, TransRef, J_Prm, Z_Prm, Q_Prm, R_Prm, Answer, MerchantNote, ClientNote})
+        Answer = CType(results(1),String)
+        MerchantNote = CType(results(2),String)
+        ClientNote = CType(results(3),String)
+        Return CType(results(0),Integer)
+    End Function
+    
+    '''<remarks/>
+    <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://ws.arkom.co.il/MTS_Transmit", RequestNamespace:="https://ws.arkom.co.il/", ResponseNamespace:="https://ws.arkom.co.il/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+    Public Function MTS_Transmit(ByVal TerminalNum As String, ByVal Password As String, ByVal TransactionID As String) As Integer
+        Dim results() As Object = Me.Invoke("MTS_Transmit", New Object() {TerminalNum, Password, TransactionID})
+        Return CType(results(0),Integer)
+    End Function
+    
+    '''<remarks/>
+    <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://ws.arkom.co.il/MTS_GetTerminalInfo", RequestNamespace:="https://ws.arkom.co.il/", ResponseNamespace:="https://ws.arkom.co.il/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+    Public Function MTS_GetTerminalInfo(ByVal TerminalNum As String, ByVal Password As String, ByRef Model As String, ByRef OSver As String) As Integer
+        Dim results() As Object = Me.Invoke("MTS_GetTerminalInfo", New Object() {TerminalNum, Password, Model, OSver})
+        Model = CType(results(1),String)
+        OSver = CType(results(2),String)
+        Return CType(results(0),Integer)
+    End Function
+    
+    '''<remarks/>
     Public Shadows Sub CancelAsync(ByVal userState As Object)
         ' This cancels the pending call that was started with the same userState object.
         MyBase.CancelAsync(userState)
@@ -560,4 +588,248 @@ Public Class MTS_WebService
         End If
         Return false
     End Function
+End Class
+
+'''<summary>
+''' The commands that MTS_TokenHandler takes as OPcode.
+'''</summary>
+Public Enum TokenCommand
+    GetToken
+    DeleteToken
+    ReplacePAN
+    QueryTokens
+    DeleteAll
+    VACUUM
+    DeleteTokenbyCC
+    GetTokenbyPAN
+End Enum
+
+'''<summary>
+''' What the completion arguments of every operation share: the results of the call, whose
+''' element 0 is the operation's integer return. Reading any value raises the call's error first.
+'''</summary>
+Public MustInherit Class MTS_CompletedEventArgs
+    Inherits System.ComponentModel.AsyncCompletedEventArgs
+    
+    Private results() As Object
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(exception, cancelled, userState)
+        Me.results = results
+    End Sub
+    
+    '''<remarks/>
+    Public ReadOnly Property Result() As Integer
+        Get
+            Return CType(Me.Value(0),Integer)
+        End Get
+    End Property
+    
+    ''' <summary>
+    ''' The out-values follow from index 1, in the order of the blocking form's ByRef parameters.
+    ''' </summary>
+    Protected Function Value(ByVal index As Integer) As Object
+        Me.RaiseExceptionIfNecessary
+        Return Me.results(index)
+    End Function
+End Class
+
+'''<remarks/>
+Public Delegate Sub MTS_PingCompletedEventHandler(ByVal sender As Object, ByVal e As MTS_PingCompletedEventArgs)
+
+'''<remarks/>
+Public Class MTS_PingCompletedEventArgs
+    Inherits MTS_CompletedEventArgs
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(results, exception, cancelled, userState)
+    End Sub
+End Class
+
+'''<remarks/>
+Public Delegate Sub MTS_GetTransactionIDCompletedEventHandler(ByVal sender As Object, ByVal e As MTS_GetTransactionIDCompletedEventArgs)
+
+'''<remarks/>
+Public Class MTS_GetTransactionIDCompletedEventArgs
+    Inherits MTS_CompletedEventArgs
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(results, exception, cancelled, userState)
+    End Sub
+    
+    '''<remarks/>
+    Public ReadOnly Property TransactionID() As String
+        Get
+            Return CType(Me.Value(1),String)
+        End Get
+    End Property
+End Class
+
+'''<remarks/>
+Public Delegate Sub MTS_PutTransactionRequestCompletedEventHandler(ByVal sender As Object, ByVal e As MTS_PutTransactionRequestCompletedEventArgs)
+
+'''<remarks/>
+Public Class MTS_PutTransactionRequestCompletedEventArgs
+    Inherits MTS_CompletedEventArgs
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(results, exception, cancelled, userState)
+    End Sub
+End Class
+
+'''<remarks/>
+Public Delegate Sub MTS_GetTransactionResultsCompletedEventHandler(ByVal sender As Object, ByVal e As MTS_GetTransactionResultsCompletedEventArgs)
+
+'''<remarks/>
+Public Class MTS_GetTransactionResultsCompletedEventArgs
+    Inherits MTS_CompletedEventArgs
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(results, exception, cancelled, userState)
+    End Sub
+    
+    '''<remarks/>
+    Public ReadOnly Property Answer() As String
+        Get
+            Return CType(Me.Value(1),String)
+        End Get
+    End Property
+    
+    '''<remarks/>
+    Public ReadOnly Property MerchantNote() As String
+        Get
+            Return CType(Me.Value(2),String)
+        End Get
+    End Property
+    
+    '''<remarks/>
+    Public ReadOnly Property ClientNote() As String
+        Get
+            Return CType(Me.Value(3),String)
+        End Get
+    End Property
+End Class
+
+'''<remarks/>
+Public Delegate Sub MTS_PutMultiTransactionRequestCompletedEventHandler(ByVal sender As Object, ByVal e As MTS_PutMultiTransactionRequestCompletedEventArgs)
+
+'''<remarks/>
+Public Class MTS_PutMultiTransactionRequestCompletedEventArgs
+    Inherits MTS_CompletedEventArgs
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(results, exception, cancelled, userState)
+    End Sub
+End Class
+
+'''<remarks/>
+Public Delegate Sub MTS_GetMultiTransactionResultsCompletedEventHandler(ByVal sender As Object, ByVal e As MTS_GetMultiTransactionResultsCompletedEventArgs)
+
+'''<remarks/>
+Public Class MTS_GetMultiTransactionResultsCompletedEventArgs
+    Inherits MTS_CompletedEventArgs
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(results, exception, cancelled, userState)
+    End Sub
+    
+    '''<remarks/>
+    Public ReadOnly Property Answer() As String
+        Get
+            Return CType(Me.Value(1),String)
+        End Get
+    End Property
+End Class
+
+'''<remarks/>
+Public Delegate Sub MTS_GetErrorDescriptionCompletedEventHandler(ByVal sender As Object, ByVal e As MTS_GetErrorDescriptionCompletedEventArgs)
+
+'''<remarks/>
+Public Class MTS_GetErrorDescriptionCompletedEventArgs
+    Inherits MTS_CompletedEventArgs
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(results, exception, cancelled, userState)
+    End Sub
+    
+    '''<remarks/>
+    Public ReadOnly Property ErrorDesc() As String
+        Get
+            Return CType(Me.Value(1),String)
+        End Get
+    End Property
+End Class
+
+'''<remarks/>
+Public Delegate Sub MTS_SendNotesCompletedEventHandler(ByVal sender As Object, ByVal e As MTS_SendNotesCompletedEventArgs)
+
+'''<remarks/>
+Public Class MTS_SendNotesCompletedEventArgs
+    Inherits MTS_CompletedEventArgs
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(results, exception, cancelled, userState)
+    End Sub
+End Class
+
+'''<remarks/>
+Public Delegate Sub MTS_PutTransactionAcknowledgeCompletedEventHandler(ByVal sender As Object, ByVal e As MTS_PutTransactionAcknowledgeCompletedEventArgs)
+
+'''<remarks/>
+Public Class MTS_PutTransactionAcknowledgeCompletedEventArgs
+    Inherits MTS_CompletedEventArgs
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(results, exception, cancelled, userState)
+    End Sub
+End Class
+
+'''<remarks/>
+Public Delegate Sub MTS_TokenHandlerCompletedEventHandler(ByVal sender As Object, ByVal e As MTS_TokenHandlerCompletedEventArgs)
+
+'''<remarks/>
+Public Class MTS_TokenHandlerCompletedEventArgs
+    Inherits MTS_CompletedEventArgs
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(results, exception, cancelled, userState)
+    End Sub
+    
+    '''<remarks/>
+    Public ReadOnly Property Token() As String
+        Get
+            Return CType(Me.Value(1),String)
+        End Get
+    End Property
+End Class
+
+'''<remarks/>
+Public Delegate Sub MTS_GetTerminalDBCompletedEventHandler(ByVal sender As Object, ByVal e As MTS_GetTerminalDBCompletedEventArgs)
+
+'''<remarks/>
+Public Class MTS_GetTerminalDBCompletedEventArgs
+    Inherits MTS_CompletedEventArgs
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(results, exception, cancelled, userState)
+    End Sub
+    
+    '''<remarks/>
+    Public ReadOnly Property DownloadLink() As String
+        Get
+            Return CType(Me.Value(1),String)
+        End Get
+    End Property
+End Class
+
+'''<remarks/>
+Public Delegate Sub MTS_TerminalDB_AckCompletedEventHandler(ByVal sender As Object, ByVal e As MTS_TerminalDB_AckCompletedEventArgs)
+
+'''<remarks/>
+Public Class MTS_TerminalDB_AckCompletedEventArgs
+    Inherits MTS_CompletedEventArgs
+    
+    Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+        MyBase.New(results, exception, cancelled, userState)
+    End Sub
 End Class
