@@ -108,7 +108,7 @@ Public Class Form1
             If (RetCode = 0) Then
                 MsgBox("עיסקה הועברה לחיוב בשרת בהצלחה")
             Else
-                ErrText = WS.MTS_GetErrorDescription(TerminalNum.Text, Password.Text, TransID.Text, RetCode.ToString, ErrText)
+                WS.MTS_GetErrorDescription(TerminalNum.Text, Password.Text, TransID.Text, RetCode.ToString, ErrText)
                 MsgBox("העברת עסקה לחיוב בשרת נכשלה" + CHR(13) + CHR(10) + RetCode.ToString + CHR(13) + CHR(10) + ErrText)
             End If
         End If
@@ -493,7 +493,7 @@ Public Class Form1
         If (RetCode = 0) Then
             MsgBox(ANS, , "עיסקה בוצעה בהצלחה")
         Else
-            ErrText = WS.MTS_GetErrorDescription(TerminalNum.Text, Password.Text, TransID.Text, RetCode.ToString, ErrText)
+            WS.MTS_GetErrorDescription(TerminalNum.Text, Password.Text, TransID.Text, RetCode.ToString, ErrText)
             MsgBox("העברת עסקה לחיוב בשרת נכשלה" + CHR(13) + CHR(10) + RetCode.ToString + CHR(13) + CHR(10) + ErrText)
         End If
     End Sub
