@@ -132,10 +132,11 @@ Public Class ServiceStub
         End If
         Select Case operation
             Case "MTS_Ping"
-            Case "MTS_PutTransactionRequest", "MTS_CC_Transaction"
+            Case "MTS_PutTransactionRequest"
                 Charge(trans, values)
-                If operation = "MTS_CC_Transaction" Then Return Answer("MTS_GetTransactionResults", values, baseUrl)
-            Case "MTS_GetTransactionResults"
+            Case "MTS_GetTransactionResults", "MTS_CC_Transaction"
+                ' The one-step charge puts the request and answers as the results do.
+                If operation = "MTS_CC_Transaction" Then Charge(trans, values)
                 If trans.Answer Is Nothing Then Return NoRequest
                 values("Answer") = trans.Answer
                 values("MerchantNote") = trans.MerchantNote
