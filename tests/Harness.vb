@@ -24,7 +24,7 @@ Public Module Harness
         ' A Notepad first on PATH that notes the files it is given in probe/opened.
         Directory.CreateDirectory("probe")
         File.Delete("probe/opened")
-        File.WriteAllText("probe/notepad.exe", "#!/bin/sh" & vbLf & "echo ""$1"" >> ""$(dirname ""$0"")/opened""" & vbLf)
+        File.WriteAllText("probe/notepad.exe", "#!/bin/sh" & vbLf & "printf '%s\n' ""$1"" >> ""$(dirname ""$0"")/opened""" & vbLf)
         Process.Start("chmod", "+x probe/notepad.exe").WaitForExit()
         Environment.SetEnvironmentVariable("PATH", Path.GetFullPath("probe") & ":" & Environment.GetEnvironmentVariable("PATH"))
     End Sub
