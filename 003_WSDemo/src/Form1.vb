@@ -270,10 +270,13 @@ Public Class Form1
                     REQ = SR.ReadToEnd()
                 End Using
                 ' Only the batch call gets three times the proxy timeout. The value is divided
-                ' back afterwards because WS is shared by every handler.
+                ' back afterwards, even when the call throws, because WS is shared by every handler.
                 WS.Timeout = WS.Timeout * 3
-                ErrCode = WS.MTS_PutMultiTransactionRequest(txtTerminalNum.Text, txtPassword.Text, txtTransID.Text, REQ)
-                WS.Timeout = WS.Timeout / 3
+                Try
+                    ErrCode = WS.MTS_PutMultiTransactionRequest(txtTerminalNum.Text, txtPassword.Text, txtTransID.Text, REQ)
+                Finally
+                    WS.Timeout = WS.Timeout / 3
+                End Try
                 Dim st2 As DateTime = Now
                 Dim stDif As TimeSpan = st2.Subtract(st1)
                 ' CInt rounds half to even, so 2.5 seconds shows as 2. The start time is taken
@@ -305,8 +308,11 @@ Public Class Form1
             WS.Timeout = WS.Timeout * 3
             ' The batch answer is asked for with the same terminal, password and ID that sent the
             ' batch.
-            ErrCode = WS.MTS_GetMultiTransactionResults(txtTerminalNum.Text, txtPassword.Text, txtTransID.Text, ANS)
-            WS.Timeout = WS.Timeout / 3
+            Try
+                ErrCode = WS.MTS_GetMultiTransactionResults(txtTerminalNum.Text, txtPassword.Text, txtTransID.Text, ANS)
+            Finally
+                WS.Timeout = WS.Timeout / 3
+            End Try
             Dim st2 As DateTime = Now
             Dim stDif As TimeSpan = st2.Subtract(st1)
             Dim elapsedTime As Integer = CInt(stDif.TotalSeconds)
@@ -324,8 +330,7 @@ Public Class Form1
                     Process.Start("notepad.exe", txtANSfn.Text)
                 End If
             Else
-                ErrCode = WS.MTS_GetErrorDescription(txtTerminalNum.Text, txtPassword.Text, txtTransID.Text, ErrCode.ToString, MsgDesc)
-                If (ErrCode = 0) Then
+                If (WS.MTS_GetErrorDescription(txtTerminalNum.Text, txtPassword.Text, txtTransID.Text, ErrCode.ToString, MsgDesc) = 0) Then
                     MsgBox(MsgDesc)
                 Else
                     MsgBox("Error " + ErrCode.ToString)
