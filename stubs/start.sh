@@ -3,7 +3,7 @@
 # Notepad stand-in first on PATH. Build first: dotnet build WS-Demo.slnx
 set -e
 stubs=$(cd "$(dirname "$0")" && pwd)
-app=$stubs/../003_WSDemo/src/bin/Debug/net48
+app=$stubs/../WS_Demo/bin/Debug/net48
 export PATH=$stubs:$PATH
 mono "$stubs/bin/Debug/net48/MTSServiceStub.exe" &
 service=$!
