@@ -109,7 +109,7 @@ Partial Class Form1
         Me.btnQueryTokens = New System.Windows.Forms.Button()
         Me.Label31 = New System.Windows.Forms.Label()
         Me.txtNewPAN = New System.Windows.Forms.TextBox()
-        Me.btnTeplacePAN = New System.Windows.Forms.Button()
+        Me.btnReplacePAN = New System.Windows.Forms.Button()
         Me.btnDeleteToken = New System.Windows.Forms.Button()
         Me.Label29 = New System.Windows.Forms.Label()
         Me.Label28 = New System.Windows.Forms.Label()
@@ -914,7 +914,7 @@ Partial Class Form1
         Me.TabPage5.Controls.Add(Me.btnQueryTokens)
         Me.TabPage5.Controls.Add(Me.Label31)
         Me.TabPage5.Controls.Add(Me.txtNewPAN)
-        Me.TabPage5.Controls.Add(Me.btnTeplacePAN)
+        Me.TabPage5.Controls.Add(Me.btnReplacePAN)
         Me.TabPage5.Controls.Add(Me.btnDeleteToken)
         Me.TabPage5.Controls.Add(Me.Label29)
         Me.TabPage5.Controls.Add(Me.Label28)
@@ -1012,14 +1012,14 @@ Partial Class Form1
         Me.txtNewPAN.Size = New System.Drawing.Size(196, 20)
         Me.txtNewPAN.TabIndex = 84
         '
-        'btnTeplacePAN
+        'btnReplacePAN
         '
-        Me.btnTeplacePAN.Location = New System.Drawing.Point(335, 342)
-        Me.btnTeplacePAN.Name = "btnTeplacePAN"
-        Me.btnTeplacePAN.Size = New System.Drawing.Size(140, 40)
-        Me.btnTeplacePAN.TabIndex = 83
-        Me.btnTeplacePAN.Text = "החלף מספר כרטיס"
-        Me.btnTeplacePAN.UseVisualStyleBackColor = True
+        Me.btnReplacePAN.Location = New System.Drawing.Point(335, 342)
+        Me.btnReplacePAN.Name = "btnReplacePAN"
+        Me.btnReplacePAN.Size = New System.Drawing.Size(140, 40)
+        Me.btnReplacePAN.TabIndex = 83
+        Me.btnReplacePAN.Text = "החלף מספר כרטיס"
+        Me.btnReplacePAN.UseVisualStyleBackColor = True
         '
         'btnDeleteToken
         '
@@ -1204,7 +1204,7 @@ Partial Class Form1
     Friend WithEvents btnDeleteToken As System.Windows.Forms.Button
     Friend WithEvents Label31 As System.Windows.Forms.Label
     Friend WithEvents txtNewPAN As System.Windows.Forms.TextBox
-    Friend WithEvents btnTeplacePAN As System.Windows.Forms.Button
+    Friend WithEvents btnReplacePAN As System.Windows.Forms.Button
     Friend WithEvents btnQueryTokens As System.Windows.Forms.Button
     Friend WithEvents btnDelALLtokens As System.Windows.Forms.Button
     Friend WithEvents btnVACUUM As System.Windows.Forms.Button

@@ -18,7 +18,7 @@ Public Class Form1
     ''' <summary>
     ''' This decodes the code typed in ErrorCode into text on the first tab.
     ''' </summary>
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim ErrDesc As String = ""
         If (WS.MTS_GetErrorDescription(TELNERA_Test_TerminalNUM, TELNERA_Test_Password, "", ErrorCode.Text, ErrDesc) = 0) Then
             ErrorDesc.Text = ErrDesc
@@ -558,7 +558,7 @@ Public Class Form1
         MsgBox(MsgDesc)
     End Sub
 
-    Private Sub btnTeplacePAN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTeplacePAN.Click
+    Private Sub btnReplacePAN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReplacePAN.Click
         ' Both the current and the replacement card number are required.
         If ((txtPAN4Token.Text = "") Or (txtNewPAN.Text = "")) Then
             Exit Sub
@@ -627,12 +627,12 @@ Public Class Form1
             Exit Sub
         End If
         Dim ErrCode As Integer = 0
-        Dim Modal As String = ""
+        Dim Model As String = ""
         Dim OSver As String = ""
         Dim MsgDesc As String = ""
-        ErrCode = WS.MTS_GetTerminalInfo(TerminalNum.Text, Password.Text, Modal, OSver)
+        ErrCode = WS.MTS_GetTerminalInfo(TerminalNum.Text, Password.Text, Model, OSver)
         If (ErrCode = 0) Then
-            MsgBox(Modal + vbCrLf + OSver)
+            MsgBox(Model + vbCrLf + OSver)
             Exit Sub
         End If
         ErrCode = WS.MTS_GetErrorDescription(TerminalNum.Text, Password.Text, TransID.Text, ErrCode.ToString, MsgDesc)

@@ -94,7 +94,7 @@ Public Class BatchAndTokenTests
             demo.Click("btnGetTokenByPAN")
             Assert.Equal(token, demo("txtToken").Text)
             demo("txtNewPAN").Text = "4580000000000018"
-            demo.Click("btnTeplacePAN")
+            demo.Click("btnReplacePAN")
             Assert.Equal("4580000000000018", demo("txtPAN4Token").Text)
             Assert.Equal({token & " 4580000000000018"}, demo.Click("btnQueryTokens"))
             demo("txtPAN4Token").Text = "4580000000000000"
@@ -119,7 +119,7 @@ Public Class BatchAndTokenTests
             demo.Click("btnGetToken")
             demo.Click("btnGetTokenByPAN")
             demo.Click("btnDeleteToken")
-            demo.Click("btnTeplacePAN")
+            demo.Click("btnReplacePAN")
             Assert.Equal("", demo("txtToken").Text)
             ' The token given is kept for the card; deleting it empties the fields.
             demo("txtPAN4Token").Text = "4580000000000000"
