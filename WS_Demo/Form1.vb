@@ -109,7 +109,7 @@ Public Class Form1
                 MsgBox("עיסקה הועברה לחיוב בשרת בהצלחה")
             Else
                 WS.MTS_GetErrorDescription(TerminalNum.Text, Password.Text, TransID.Text, RetCode.ToString, ErrText)
-                MsgBox("העברת עסקה לחיוב בשרת נכשלה" + CHR(13) + CHR(10) + RetCode.ToString + CHR(13) + CHR(10) + ErrText)
+                MsgBox("העברת עסקה לחיוב בשרת נכשלה" + vbCrLf + RetCode.ToString + vbCrLf + ErrText)
             End If
         End If
     End Sub
@@ -135,8 +135,6 @@ Public Class Form1
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim RetCode As Integer = 0
         Dim ANS As String = ""
-        Dim MoreData As Integer = 0
-        Dim MoreDataDesc As String = ""
         Dim CNotePath As String = ""
         Dim MNotePath As String = ""
         Dim I As Integer = 0
@@ -175,12 +173,12 @@ Public Class Form1
                 ' "B" are written.
                 For I = 0 To UBound(TK) - 1
                     BUF = TK(I)
-                    txtMNote.Text += BUF + CHR(13) + CHR(10)
+                    txtMNote.Text += BUF + vbCrLf
                 Next
                 TK = Split(Teken, vbLf)
                 For I = 0 To UBound(TK) - 1
                     BUF = TK(I)
-                    txtCNote.Text += BUF + CHR(13) + CHR(10)
+                    txtCNote.Text += BUF + vbCrLf
                 Next
 
                 ' Files are written and opened only when the checkbox is ticked. Each slip opens
@@ -205,7 +203,7 @@ Public Class Form1
 
             Else
                 WS.MTS_GetErrorDescription(TerminalNum.Text, Password.Text, TransactionID.Text, RetCode.ToString, BUF)
-                MsgBox("Error " + RetCode.ToString + CHR(13) + CHR(10) + BUF)
+                MsgBox("Error " + RetCode.ToString + vbCrLf + BUF)
             End If
         End If
     End Sub
@@ -236,7 +234,6 @@ Public Class Form1
     End Sub
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
-        Dim myStream As Stream = Nothing
         Dim openFileDialog1 As New OpenFileDialog()
 
         openFileDialog1.InitialDirectory = "c:\"
@@ -287,10 +284,10 @@ Public Class Form1
                     ' plus "TXT", so "C:\data\batch.req" becomes "C:\data\batch.TXT". This relies
                     ' on a three-letter extension.
                     txtANSfn.Text = Mid(txtREQfn.Text, 1, txtREQfn.Text.Length - 3) + "TXT"
-                    MsgBox("קובץ חיובים הועבר בהצלחה" + CHR(13) + CHR(10) + elapsedTime.ToString + " Secs")
+                    MsgBox("קובץ חיובים הועבר בהצלחה" + vbCrLf + elapsedTime.ToString + " Secs")
                 Else
                     txtANSfn.Text = ""
-                    MsgBox("Error " + ErrCode.ToString + CHR(13) + CHR(10) + elapsedTime.ToString + " Secs")
+                    MsgBox("Error " + ErrCode.ToString + vbCrLf + elapsedTime.ToString + " Secs")
                 End If
             End If
         End If
@@ -317,7 +314,7 @@ Public Class Form1
             Dim stDif As TimeSpan = st2.Subtract(st1)
             Dim elapsedTime As Integer = CInt(stDif.TotalSeconds)
             If (ErrCode = 0) Then
-                MsgBox("קובץ תשובה התקבל בהצלחה" + CHR(13) + CHR(10) + elapsedTime.ToString + " Secs")
+                MsgBox("קובץ תשובה התקבל בהצלחה" + vbCrLf + elapsedTime.ToString + " Secs")
                 Dim TK() As String = Split(ANS, vbLf)
                 Using SW As StreamWriter = New StreamWriter(txtANSfn.Text, False, System.Text.Encoding.Default)
                     ' Unlike the slip loops, every piece is written here, so an answer ending in
@@ -347,13 +344,11 @@ Public Class Form1
 
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Line As String = ""
-        Dim ws_Resut As Integer = 0
         ' The path is fixed. The first line is the terminal number and the second is the password.
         ' A missing second line leaves the password as Nothing.
         Dim strFileName As String = "C:\WS-Demo.INI"
         If (Not File.Exists(strFileName)) Then
-            MsgBox("קובץ פרמטרים לא נמצא" + chr(13) + chr(10) + strFileName)
+            MsgBox("קובץ פרמטרים לא נמצא" + vbCrLf + strFileName)
             End
         End If
         ' True makes the reader detect the encoding from a byte order mark.
@@ -367,8 +362,7 @@ Public Class Form1
         TerminalNum.Text = TELNERA_Test_TerminalNUM
         Password.Text = TELNERA_Test_Password
         lblwsURL.Text = WS.Url
-        ws_Resut = WS.MTS_Ping(TELNERA_Test_TerminalNUM, TELNERA_Test_Password)
-        ws_Resut = 0
+        WS.MTS_Ping(TELNERA_Test_TerminalNUM, TELNERA_Test_Password)
         'Initialization Error Code
         ErrorCode.Text = "000"
 
@@ -499,7 +493,7 @@ Public Class Form1
             MsgBox(ANS, , "עיסקה בוצעה בהצלחה")
         Else
             WS.MTS_GetErrorDescription(TerminalNum.Text, Password.Text, TransID.Text, RetCode.ToString, ErrText)
-            MsgBox("העברת עסקה לחיוב בשרת נכשלה" + CHR(13) + CHR(10) + RetCode.ToString + CHR(13) + CHR(10) + ErrText)
+            MsgBox("העברת עסקה לחיוב בשרת נכשלה" + vbCrLf + RetCode.ToString + vbCrLf + ErrText)
         End If
     End Sub
     ''' <summary>
